@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.Text;
 using System.IO;
 using System.Windows.Forms;
@@ -6,10 +7,52 @@ using Microsoft.Scripting;
 using Microsoft.Scripting.Hosting;
 using IronPython.Hosting;
 using IronPython.Runtime.Exceptions;
+using IronPython.Runtime.Types;
 using Plugins;
 
 namespace EmbeddingPlugin
 {
+    /// <summary>
+    /// One IronPython engine for the plugin files of a folder: their output and errors go into the text box.
+    /// </summary>
+    internal class Engine
+    {
+        private ScriptEngine _engine = Python.CreateEngine();
+        private TextBox _output;
+
+        public List<Plugin> Plugins { get; } = new List<Plugin>();
+
+        public Engine(TextBox output, string folder)
+        {
+            _output = output;
+            _engine.Runtime.IO.SetOutput(new PythonStream(output), Encoding.UTF8);
+            _engine.Runtime.LoadAssembly(typeof(Plugin).Assembly);
+            string[] files = Directory.GetFiles(folder, "*.py");
+            Array.Sort(files, StringComparer.Ordinal);
+            foreach (string file in files)
+                Run(() =>
+                {
+                    foreach (var item in _engine.ExecuteFile(file).GetItems())
+                        if (item.Value is PythonType type && type.__clrtype__().IsSubclassOf(typeof(Plugin)))
+                            Plugins.Add((Plugin)(object)_engine.Operations.CreateInstance(type));
+                });
+        }
+
+        public void ExecutePluginAtIndex(int index) => Run(Plugins[index].Execute);
+
+        private void Run(Action action)
+        {
+            try
+            {
+                action();
+            }
+            catch (Exception e)
+            {
+                _output.AppendText(_engine.GetService<ExceptionOperations>().FormatException(e) + Environment.NewLine);
+            }
+        }
+    }
+
     /// <summary>
     /// Routes script output into the text box: each Write is decoded as UTF-8 and appended, so
     /// nothing is kept in the underlying memory buffer.
